@@ -7,11 +7,12 @@ Public Class Abilitazione
     Private strCod As String
 
     Private Sub Stampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStampa.Click
-        ' The result stays Cancel on the print path; only a successful activation returns OK.
-        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.prtDialogo.ShowDialog()
         Me.Abilitare.NomeApplicazione = Application.ProductName
         Me.Abilitare.Stampa(Me.lblCodice.Text)
+        ' The result stays Cancel on the print path; only a successful activation returns OK. It is
+        ' set after printing, since it closes the form, and closing releases Abilitare.
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
 

@@ -118,8 +118,9 @@ Public Class frmPrincipale
                 SSCC.Text = ""
             End If
         Next
-        txtDataScad.Text = ""
+        ' The mask is cleared before the text, as in txtDataScad_LostFocus, so that no literals stay.
         txtDataScad.Mask = ""
+        txtDataScad.Text = ""
         RicavaGenerali()
         If aLista.Count > 0 Then
             'Legge la tabella dati di default se esiste un record li rilegge
@@ -279,14 +280,14 @@ Public Class frmPrincipale
     End Sub
 
     Private Sub frmPrincipale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' The form stays hidden while the access check runs. On failure Close raises FormClosed,
-        ' which exits the application.
+        ' The form stays hidden while the access check runs. On failure the application exits;
+        ' Close would first validate the empty company code, which cancels it.
         Me.Hide()
         If Inizio() Then
             AggiornamentoDatabase()
             Pulisci()
         Else
-            Me.Close()
+            Application.Exit()
         End If
     End Sub
     ''' <summary>

@@ -49,7 +49,7 @@ Namespace AttivaPGM
         End Function
 
         Public Sub Stampa(ByVal codice As String)
-            StampaTesto.Stampa(NomeApplicazione & vbCrLf & "Codice di richiesta: " & codice, "")
+            StampaPagina.Stampa(NomeApplicazione & vbCrLf & "Codice di richiesta: " & codice, "")
         End Sub
 
         Public Function Abilita(ByVal codice As String, ByVal richiesta As String, ByVal salva As Boolean) As Boolean

@@ -61,7 +61,7 @@ Namespace Reportman.Drawing.Forms
         Public Property ShowPrintDialog As Boolean
 
         Public Sub Print(ByVal metafile As String)
-            StampaTesto.Stampa(metafile, ForcePrinterName)
+            StampaPagina.Stampa(metafile, ForcePrinterName)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose

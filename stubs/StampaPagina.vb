@@ -3,7 +3,7 @@
 Imports System.Drawing
 Imports System.Drawing.Printing
 
-Friend Module StampaTesto
+Friend Module StampaPagina
     ' An empty printer name prints on the default printer.
     Friend Sub Stampa(ByVal testo As String, ByVal stampante As String)
         Using documento As New PrintDocument(), carattere As New Font(FontFamily.GenericMonospace, 10)
