@@ -375,7 +375,7 @@ Public Class frmPrincipale
         If IsDate(valori("DataScad")) Then
             txtDataScad.Text = valori("DataScad")
         End If
-        txtCodifica.Text = valori("UpcEan")
+        txtCodifica.Text = valori("UPCEAN")
         If IsDBNull(valori("Cliente")) Then
             txtCliente.Text = ""
         Else
