@@ -13,13 +13,13 @@ setup() {
     apt-get install -y -qq mono-complete libmono-sqlite4.0-cil libsqlite3-0 cups cups-pdf \
       xvfb poppler-utils xdg-utils >/dev/null
   fi
-  pgrep -x cupsd >/dev/null || cupsd
+  lpstat -r >/dev/null 2>&1 || cupsd
   for i in $(seq 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.2; done
   lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
   lpadmin -d PDF
   if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:99
-    pgrep -f "Xvfb :99" >/dev/null || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 1; }
+    [ -e /tmp/.X11-unix/X99 ] || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 1; }
   fi
 }
 
