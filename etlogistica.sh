@@ -13,8 +13,8 @@ setup() {
     apt-get install -y -qq mono-complete libmono-sqlite4.0-cil libsqlite3-0 cups cups-pdf \
       xvfb poppler-utils xdg-utils >/dev/null
   fi
-  lpstat -r >/dev/null 2>&1 || cupsd
-  for i in $(seq 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.2; done
+  lpstat -r 2>/dev/null | grep -q "is running" || cupsd
+  for i in $(seq 50); do lpstat -r 2>/dev/null | grep -q "is running" && break; sleep 0.2; done
   lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
   lpadmin -d PDF
   if [ -z "${DISPLAY:-}" ]; then
