@@ -24,7 +24,7 @@ setup() {
 }
 
 case "${1:-}" in
-  test)  setup; LANG=C.UTF-8 dotnet test tests ;;
+  test)  setup; LC_ALL=C.UTF-8 dotnet test tests ;;
   start) setup; dotnet build src -v q -nologo; cd src/bin/Debug/net48 && exec mono EtLogistica.exe ;;
   *)     echo "usage: $0 test|start"; exit 2 ;;
 esac
