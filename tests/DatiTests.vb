@@ -80,8 +80,7 @@ Public Class DatiTests
     Public Sub Cerca_FiltraPerLottoESSCC_ERiportaLEtichettaScelta()
         Esegui(Sub()
                    Dim frm As frmPrincipale = AvviaConDati()
-                   Dim db As New cOdbcDB() With {.Connessione_DB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Database & ";"}
-                   db.ExecuteSQLNonQuery({
+                   Db().ExecuteSQLNonQuery({
                        "Insert into Etichette(DescrArt1,SSCC,SeqPall,EAN,Quantita,Lotto,DataScad,UpcEan,Cliente,Cliente1) Values('BISCOTTI','080123450000000425','000000042','8012345678901','24','L001',#12/31/2027#,'x','','');",
                        "Insert into Etichette(DescrArt1,SSCC,SeqPall,EAN,Quantita,Lotto,DataScad,UpcEan,Cliente,Cliente1) Values('CRACKERS','080123450000000432','000000043','8012345678918','10','L002',#06/30/2028#,'x','','');"})
                    Dim righe As New List(Of Integer)
@@ -119,9 +118,8 @@ Public Class DatiTests
                    AvviaConDati().cmdUscita.PerformClick()
                End Sub)
         Esegui(Sub()
-                   Dim db As New cOdbcDB() With {.Connessione_DB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Database & ";"}
                    Using r As New Risposte()
-                       Assert.Equal(0, db.ExecuteSQLNonQuery({"Update Impostazioni set UltimaSeqPall='000000099';", "Update Nessuna set x=1;"}))
+                       Assert.Equal(0, Db().ExecuteSQLNonQuery({"Update Impostazioni set UltimaSeqPall='000000099';", "Update Nessuna set x=1;"}))
                        Assert.Single(r.Messaggi)
                    End Using
                    Assert.Equal("000000041", Righe("Select UltimaSeqPall from Impostazioni").Single()(0))

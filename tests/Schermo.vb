@@ -56,8 +56,7 @@ Friend Class Risposte
 End Class
 
 Friend Module Schermo
-    Friend ReadOnly Cartella As String = Path.GetDirectoryName(GetType(frmPrincipale).Assembly.Location)
-    Friend ReadOnly Database As String = Path.Combine(Cartella, "Logistica.mdb")
+    Friend ReadOnly Database As String = Path.Combine(Path.GetDirectoryName(GetType(frmPrincipale).Assembly.Location), "Logistica.mdb")
 
     ''' <summary>
     ''' Runs a test on a thread of its own: the program ends with Application.Exit, whose quit
@@ -110,9 +109,15 @@ Friend Module Schermo
         Evento(frm.txtDataScad, "OnLostFocus", EventArgs.Empty)
     End Sub
 
+    ''' <summary>The program's own database class, on the database beside the program.</summary>
+    Friend Function Db() As cOdbcDB
+        Return New cOdbcDB() With {.Connessione_DB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Database & ";"}
+    End Function
+
     Friend Function Righe(ByVal sql As String) As List(Of String())
-        Dim db As New cOdbcDB() With {.Connessione_DB = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Database & ";", .stringaSQL = sql}
-        Return db.ElencoDati().Cast(Of String())().ToList()
+        Dim lettore As cOdbcDB = Db()
+        lettore.stringaSQL = sql
+        Return lettore.ElencoDati().Cast(Of String())().ToList()
     End Function
 
     ''' <summary>Raises a control's event as Windows Forms does, e.g. "OnLostFocus".</summary>
