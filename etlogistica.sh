@@ -19,7 +19,10 @@ setup() {
   lpadmin -d PDF
   if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:99
-    pgrep -f "Xvfb :99" >/dev/null || { Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 1; }
+    if ! pgrep -f "Xvfb :99" >/dev/null; then
+      rm -f /tmp/.X99-lock /tmp/.X11-unix/X99
+      Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 1
+    fi
   fi
 }
 
