@@ -21,7 +21,8 @@ setup() {
     export DISPLAY=:99
     if ! pgrep -f "Xvfb :99" >/dev/null; then
       rm -f /tmp/.X99-lock /tmp/.X11-unix/X99
-      Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 1
+      Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
+      for i in $(seq 50); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.2; done
     fi
   fi
 }
