@@ -52,7 +52,7 @@ Public Class frmRicerche
         End If
     End Sub
 
-    Private Sub txtRicLotto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRicLotto.KeyDown, txtRicSSCC.KeyDown
+    Private Sub txtRicLotto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRicLotto.KeyUp, txtRicSSCC.KeyUp
         If e.KeyCode = Keys.Enter Then
             ' An empty filter is ignored and the current list stays.
             If sender.text = "" Then Exit Sub

@@ -89,7 +89,7 @@ Public Class DatiTests
                            Sub(f)
                                Dim invio = Sub(t As ToolStripTextBox, testo As String)
                                                t.Text = testo
-                                               Evento(t.TextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+                                               Evento(t.TextBox, "OnKeyUp", New KeyEventArgs(Keys.Enter))
                                                righe.Add(f.EtichetteDataGridView.RowCount)
                                            End Sub
                                righe.Add(f.EtichetteDataGridView.RowCount)
