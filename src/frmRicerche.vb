@@ -52,7 +52,9 @@ Public Class frmRicerche
         End If
     End Sub
 
-    Private Sub txtRicLotto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRicLotto.KeyUp, txtRicSSCC.KeyUp
+    Private Sub txtRicLotto_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRicLotto.KeyDown, txtRicSSCC.KeyDown, txtRicLotto.KeyUp, txtRicSSCC.KeyUp
+        ' Under Mono, Enter raises KeyDown when the menu item gave the box its focus and KeyUp alone
+        ' when a click did; the box is emptied after filtering, so a second call stops below.
         If e.KeyCode = Keys.Enter Then
             ' An empty filter is ignored and the current list stays.
             If sender.text = "" Then Exit Sub

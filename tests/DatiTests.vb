@@ -87,15 +87,16 @@ Public Class DatiTests
                    Using r As New Risposte()
                        r.Quando(Of frmRicerche)(
                            Sub(f)
-                               Dim invio = Sub(t As ToolStripTextBox, testo As String)
+                               ' Enter's KeyUp after a click in the box; its KeyDown after the menu item's Focus.
+                               Dim invio = Sub(t As ToolStripTextBox, testo As String, fase As String)
                                                t.Text = testo
-                                               Evento(t.TextBox, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                                               Evento(t.TextBox, fase, New KeyEventArgs(Keys.Enter))
                                                righe.Add(f.EtichetteDataGridView.RowCount)
                                            End Sub
                                righe.Add(f.EtichetteDataGridView.RowCount)
-                               invio(f.txtRicSSCC, "999")
-                               invio(f.txtRicSSCC, "0432")
-                               invio(f.txtRicLotto, "l002")
+                               invio(f.txtRicSSCC, "999", "OnKeyUp")
+                               invio(f.txtRicSSCC, "0432", "OnKeyDown")
+                               invio(f.txtRicLotto, "l002", "OnKeyUp")
                                f.EtichetteDataGridView.CurrentCell = f.EtichetteDataGridView.Rows(0).Cells(1)
                                Evento(f.EtichetteDataGridView, "OnCellClick", New DataGridViewCellEventArgs(1, 0))
                                f.OK_Button.PerformClick()
