@@ -44,7 +44,7 @@ Friend Class cOdbcDB
 #Region "Metodi Pubblici"
     ''' <summary>
     ''' Every row overwrites the same array, so only the last row's values come back. A failed open
-    ''' or a query with no rows yields one empty string, and errors are silently dropped.
+    ''' or a query with no rows yields one empty string, and an error is shown in a message.
     ''' </summary>
     Public Function ElencoDatiOld() As String()
         Dim dataReader As OleDb.OleDbDataReader
@@ -66,11 +66,12 @@ Friend Class cOdbcDB
                     If dataReader.IsDBNull(i) Then
                         strDatiCampo(i) = ""
                     Else
-                        strDatiCampo(i) = dataReader.GetString(i)
+                        strDatiCampo(i) = CStr(dataReader.GetValue(i))
                     End If
                 Next
             Loop
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "cOdbcBD - ElencoDatiOld", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             If Not dataReader Is Nothing Then
                 dataReader.Close()
@@ -192,7 +193,7 @@ Friend Class cOdbcDB
                 If Not sqlTran Is Nothing Then
                     sqlTran.Rollback()
                 End If
-            Catch excRollback As OleDbException
+            Catch excRollback As Exception
                 ' Throws an InvalidOperationException if the connection 
                 ' is closed or the transaction has already been rolled  
                 ' back on the server.

@@ -179,7 +179,12 @@ Public Class frmPrincipale
                 report.Params("SSCC").Value = strSSCC
             End If
             report.Params("QUANTITA").Value = txtQuantità.Text
-            report.Params("SEQPALL").Value = strSeqPall
+            ' A reprinted label shows its stored sequence, not the current counter.
+            If blnModifica Then
+                report.Params("SEQPALL").Value = txtPallet.Text
+            Else
+                report.Params("SEQPALL").Value = strSeqPall
+            End If
             report.Params("DATASCAD").Value = txtDataScad.Text
             report.Params("LOTTO").Value = txtLotto.Text
             If txtCliente.Text.Length > 0 Then
@@ -308,7 +313,7 @@ Public Class frmPrincipale
         If blnModifica Then
             strScript(0) = _
             "Update Etichette set DescrArt1='" & SistemaApici(txtDescrArt.Text) & "',SSCC='" & SistemaApici(strSSCC) & "',SeqPall= '" & _
-                SistemaApici(strSeqPall) & "',EAN='" & SistemaApici(txtEAN.Text) & "',Quantita='" & SistemaApici(txtQuantità.Text) & "',Lotto='" & _
+                SistemaApici(txtPallet.Text) & "',EAN='" & SistemaApici(txtEAN.Text) & "',Quantita='" & SistemaApici(txtQuantità.Text) & "',Lotto='" & _
                 SistemaApici(txtLotto.Text) & "',DataScad=" & CDate(txtDataScad.Text).ToString("#MM/dd/yyyy#") & ",UpcEan='" & SistemaApici(txtCodifica.Text) & _
                 "',Cliente='" & SistemaApici(txtCliente.Text) & "',Cliente1='" & SistemaApici(txtCliente1.Text) & "' where id=" & SistemaNumero(strId) & ";"
             strScript(1) = "Update Impostazioni set UltimaSeqPall='" & SistemaApici(strSeqPall) & "';"

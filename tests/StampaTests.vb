@@ -89,8 +89,11 @@ Public Class StampaTests
     Public Sub Ristampa_DaCerca_StampaUnaEtichettaConLoStessoSSCC_SenzaAvanzareIlContatore()
         Esegui(Sub()
                    Dim frm As frmPrincipale = AvviaConDati()
+                   Dim inizio() As String = Directory.GetFiles(CartellaPdf())
                    Articolo(frm, "12/31/2027")
+                   frm.upNumEtichette.Value = 2
                    frm.cmdPrint.PerformClick()
+                   Stampe(inizio, 2)
                    Dim prima() As String = Directory.GetFiles(CartellaPdf())
                    Using r As New Risposte()
                        r.Quando(Of frmRicerche)(Sub(f)
@@ -105,8 +108,9 @@ Public Class StampaTests
                    Dim pagina As String = Stampe(prima, 1).Single()
                    Assert.Contains("00080123450000000425", pagina)
                    Assert.Contains("(00)080123450000000425", pagina)
-                   Assert.Equal({"080123450000000425", "30"}, Righe("Select SSCC,Quantita from Etichette").Single())
-                   Assert.Equal("000000042", Righe("Select UltimaSeqPall from Impostazioni").Single()(0))
+                   Assert.Matches("Seq\. pallet +000000042", pagina)
+                   Assert.Equal({"080123450000000425", "000000042", "30"}, Righe("Select SSCC,SeqPall,Quantita from Etichette order by Id").First())
+                   Assert.Equal("000000043", Righe("Select UltimaSeqPall from Impostazioni").Single()(0))
                    frm.cmdUscita.PerformClick()
                End Sub)
     End Sub
