@@ -229,16 +229,13 @@ Public Class frmPrincipale
         Dim strScript() As String
         'Controllo se vi è almeno un dato di stampante sulla tabella generali
         'altrimenti inserisce un valore di default.
-        Dim dbIn As cOdbcDB
         strScript = New String(0 To 0) {"Select * from Impostazioni"}
         db = New cOdbcDB
-        dbIn = db
-        With dbIn
+        With db
             .Connessione_DB = strConnDb
             .stringaSQL = strScript(0)
             aLista = .ElencoDati
         End With
-        dbIn = Nothing
         ' The Update below has no WHERE clause and affects every row. An Insert happens only when
         ' the table is empty, which keeps the table to a single row.
         If aLista.Count = 0 Then
@@ -266,16 +263,13 @@ Public Class frmPrincipale
         Dim strScript() As String
         'Controllo se vi è almeno un dato di stampante sulla tabella generali
         'altrimenti inserisce un valore di default.
-        Dim dbIn As cOdbcDB
         strScript = New String(0 To 0) {"Select * from Impostazioni"}
         db = New cOdbcDB
-        dbIn = db
-        With dbIn
+        With db
             .Connessione_DB = strConnDb
             .stringaSQL = strScript(0)
             aLista = .ElencoDati
         End With
-        dbIn = Nothing
         db = Nothing
     End Sub
 
@@ -332,14 +326,11 @@ Public Class frmPrincipale
             strScript(1) = "Update Impostazioni set UltimaSeqPall='" & SistemaApici(strSeqPall) & "';"
             Debug.Print(strScript(0), strScript(1))
         End If
-        Dim dbIn As cOdbcDB
         db = New cOdbcDB
-        dbIn = db
-        With dbIn
+        With db
             .Connessione_DB = strConnDb
             .ExecuteSQLNonQuery(strScript)
         End With
-        dbIn = Nothing
         db = Nothing
     End Sub
     Private Sub cmdCerca_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCerca.Click
