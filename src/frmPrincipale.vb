@@ -76,8 +76,7 @@ Public Class frmPrincipale
         If intSomma Mod 10 = 0 Then
             CalcolaChkDigit = "0"
         Else
-            Dim Res As Integer = 10 - (intSomma Mod 10)
-            CalcolaChkDigit = Res.ToString
+            CalcolaChkDigit = (10 - (intSomma Mod 10)).ToString
         End If
     End Function
     Private Function Splitta(ByVal stringa As String) As String()
@@ -159,7 +158,7 @@ Public Class frmPrincipale
         For intCont As Integer = 0 To Convert.ToInt32(upNumEtichette.Value - 1)
             report = New Reportman.Reporting.Report()
             report.LoadFromFile(Modulo.strPath & "\logistica.rep")
-            report.PreviewWindow = CType(1, Reportman.Drawing.PreviewWindowStyleType)
+            report.PreviewWindow = Reportman.Drawing.PreviewWindowStyleType.Maximized
             printout = New Reportman.Drawing.Forms.PrintOutWinForms()
             If txtIntestazione.Text.Length > 0 Then
                 report.Params("TITOLO").Value = txtIntestazione.Text
