@@ -80,7 +80,7 @@ Public Class frmRicerche
         For Each item As DataGridViewCell In Me.EtichetteDataGridView.CurrentRow.Cells
             ' Keys are the designer column names (id, SSCC, EAN...), not the header captions; Add
             ' throws on a duplicate key, hence the Clear above.
-            Risultati.Add(Me.EtichetteDataGridView.Columns(item.ColumnIndex).Name.ToString, item.Value)
+            Risultati.Add(Me.EtichetteDataGridView.Columns(item.ColumnIndex).Name, item.Value)
         Next
     End Sub
     ''' <summary>
