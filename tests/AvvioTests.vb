@@ -1,4 +1,4 @@
-''' <summary>J1 trial gate, J2 activation request, J10 exit.</summary>
+''' <summary>The trial gate, the activation request and the exit.</summary>
 Public Class AvvioTests
     <Fact>
     Public Sub PrimoAvvio_MostraTrentaGiorniDiProva_PoiSplashEFinestraPrincipale()

@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 
-''' <summary>J3 database and general data at start, J4 saving them, J9 Pulisci, J8 search.</summary>
+''' <summary>The database and general data at start, saving them, Pulisci and the search.</summary>
 Public Class DatiTests
     <Fact>
     Public Sub PrimoAvvio_CreaIlDatabase_IDatiGeneraliSalvatiTornanoAlRiavvio()

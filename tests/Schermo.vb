@@ -87,7 +87,7 @@ Friend Module Schermo
         Return frm
     End Function
 
-    ''' <summary>Starts on an empty database and saves the general data of the issues' example.</summary>
+    ''' <summary>Starts on an empty database and saves the general data of the example company 8012345.</summary>
     Friend Function AvviaConDati() As frmPrincipale
         File.Delete(Database)
         Dim frm As frmPrincipale = Avvia()
@@ -98,7 +98,7 @@ Friend Module Schermo
         Return frm
     End Function
 
-    ''' <summary>The article of the issues' example; leaving the expiry field builds "Codifica".</summary>
+    ''' <summary>The example article; leaving the expiry field builds "Codifica".</summary>
     Friend Sub Articolo(ByVal frm As frmPrincipale, ByVal scadenza As String)
         frm.txtEAN.Text = "8012345678901"
         frm.txtDescrArt.Text = "Biscotti"

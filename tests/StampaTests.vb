@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>J5 printer, J6 GS1-128 string, J7 printing, J8 reprint.</summary>
+''' <summary>The printer, the GS1-128 string, printing and reprinting.</summary>
 Public Class StampaTests
     <Fact>
     Public Sub SceltaStampante_ElencaLeStampantiInstallate_ERiportaLaScelta()
